@@ -43,7 +43,7 @@ Module PublicDeclarations
     Public StartFileName As String = "start.ini"
     Public LgFileNames() As String = {"Lng103g.txt", "Lng103e.txt", "Lng103u.txt"}
     Public LgNames() As String = {"german", "english", "user"}
-    Public language As Integer
+    Public language As Language
     Public ActFileName As String
     Public mru(5) As String
     Private mruItemCount As Integer
@@ -687,3 +687,11 @@ Module PublicDeclarations
 
 
 End Module
+
+Namespace Global
+    Public Enum Language
+        GE
+        UK
+        US
+    End Enum
+End Namespace
