@@ -109,8 +109,9 @@ Partial Class LoginDialog
         'LoginDialog
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(294, 287)
+        Me.Text = "Benutzeranmeldung"
         Me.ControlBox = False
+        Me.ClientSize = New System.Drawing.Size(294, 287)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.GroupBox2)

@@ -86,9 +86,9 @@ Partial Class Monitor
         Me.Label4.Location = New System.Drawing.Point(16, 20)
         Me.Label4.Size = New System.Drawing.Size(88, 16)
         Me.Label5.Location = New System.Drawing.Point(112, 20)
-        Me.Label5.Size = New System.Drawing.Size(88, 16)
+        Me.Label5.Size = New System.Drawing.Size(64, 16)
         Me.Label6.Location = New System.Drawing.Point(184, 20)
-        Me.Label6.Size = New System.Drawing.Size(88, 16)
+        Me.Label6.Size = New System.Drawing.Size(64, 16)
         '
         'GroupBox4
         '
@@ -110,9 +110,9 @@ Partial Class Monitor
         Me.GroupBox5.Size = New System.Drawing.Size(280, 48)
         Me.GroupBox5.TabStop = False
         Me.Label8.Location = New System.Drawing.Point(112, 20)
-        Me.Label8.Size = New System.Drawing.Size(88, 16)
+        Me.Label8.Size = New System.Drawing.Size(64, 16)
         Me.Label16.Location = New System.Drawing.Point(184, 20)
-        Me.Label16.Size = New System.Drawing.Size(88, 16)
+        Me.Label16.Size = New System.Drawing.Size(64, 16)
         '
         Me.Label10.Location = New System.Drawing.Point(16, 296)
         Me.Label10.Size = New System.Drawing.Size(176, 16)
@@ -127,8 +127,9 @@ Partial Class Monitor
         'Monitor
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.ClientSize = New System.Drawing.Size(294, 323)
+        Me.Text = "Messumformer Monitor"
         Me.ControlBox = False
+        Me.ClientSize = New System.Drawing.Size(294, 323)
         Me.Controls.Add(Me.GroupBox1)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.GroupBox3)

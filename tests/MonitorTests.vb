@@ -18,6 +18,27 @@ Public Class MonitorTests
     End Sub
 
     <Fact>
+    Sub MonitorSaysNoAnswerWhenTheDeviceStops()
+        Dim port = UI.FreePort()
+        Dim dev = UI.StartDevice(port, "50")
+        Environment.SetEnvironmentVariable("MSCOMM_COM2", "127.0.0.1:" & port)
+        Try
+            UI.Run(Sub()
+                       CommTests.OpenCom(2)
+                       F1.MenuItem16.PerformClick()
+                       Assert.True(UI.Pump(5000, Function() Mon.Label1.Text <> ""))
+                       dev.Kill()
+                       Assert.True(UI.Pump(5000, Function() Mon.Label10.Text = ds(112)))
+                       Assert.Equal("", Mon.Label1.Text)
+                       Mon.Button1.PerformClick()
+                   End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("MSCOMM_COM2", Nothing)
+            UI.Run(Sub() CommTests.OpenCom(1))
+        End Try
+    End Sub
+
+    <Fact>
     Sub GoodReplyShowsItsValues()
         UI.Run(Sub()
                    US.OutMode = 0

@@ -25,6 +25,7 @@ Namespace AxMSCommLib
 
         Private Shared ReadOnly Cp1252 As System.Text.Encoding = System.Text.Encoding.GetEncoding(1252)
         Private client As System.Net.Sockets.TcpClient
+        Private line As System.Net.Sockets.NetworkStream
         Private received As String = ""
         Private WithEvents poll As New System.Windows.Forms.Timer With {.Interval = 10}
 
@@ -61,6 +62,7 @@ Namespace AxMSCommLib
                     If String.IsNullOrEmpty(address) Then Throw New System.IO.IOException("COM" & CommPort & " does not exist")
                     Dim parts() As String = address.Split(":"c)
                     client = New System.Net.Sockets.TcpClient(parts(0), Integer.Parse(parts(1)))
+                    line = client.GetStream()
                     received = ""
                     poll.Start()
                 Else
@@ -79,7 +81,7 @@ Namespace AxMSCommLib
             Set(value As Object)
                 Dim bytes() As Byte = Cp1252.GetBytes(CStr(value))
                 Try
-                    client.GetStream().Write(bytes, 0, bytes.Length)
+                    line.Write(bytes, 0, bytes.Length)
                 Catch ex As System.IO.IOException
                 End Try
             End Set
@@ -99,12 +101,17 @@ Namespace AxMSCommLib
 
         Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles poll.Tick
             If client Is Nothing Then Exit Sub
-            Dim n As Integer = client.Available
-            If n > 0 Then
-                Dim bytes(n - 1) As Byte
-                n = client.GetStream().Read(bytes, 0, n)
-                received &= Cp1252.GetString(bytes, 0, n)
-            End If
+            Dim n As Integer = 0
+            Try
+                n = client.Available
+                If n > 0 Then
+                    Dim bytes(n - 1) As Byte
+                    n = line.Read(bytes, 0, n)
+                    received &= Cp1252.GetString(bytes, 0, n)
+                End If
+            Catch ex As System.Net.Sockets.SocketException
+            Catch ex As System.IO.IOException
+            End Try
             If n > 0 AndAlso RThreshold > 0 AndAlso received.Length >= RThreshold Then
                 CommEvent = MSCommLib.OnCommConstants.comEvReceive
                 RaiseEvent OnComm(Me, EventArgs.Empty)
