@@ -108,7 +108,7 @@ Public Class DialogTests
                    Assert.True(UI.Pump(3000, Function() ComSuccess = 4))
                    Comm.RqInputs()
                    Assert.True(UI.Pump(3000, Function() Mon.Label9.Text <> ""))
-                   Assert.Equal("12.00" & ds(21), Mon.Label9.Text)
+                   Assert.Equal("12,00" & ds(21), Mon.Label9.Text)
                    Assert.True(Mon.Label8.Enabled)
                    pt.Button2.PerformClick()
                    Assert.True(UI.Pump(3000, Function() ComSuccess = 4))
@@ -121,7 +121,7 @@ Public Class DialogTests
     <Fact>
     Sub AnalogTestValueOutsideTheRangeIsRefused()
         UI.Run(Sub()
-                   For Each c In {New With {.Mode = 0, .Value = "25.6", .Msg = 267}, New With {.Mode = 3, .Value = "12.8", .Msg = 268}}
+                   For Each c In {New With {.Mode = 0, .Value = "25,6", .Msg = 267}, New With {.Mode = 3, .Value = "12,8", .Msg = 268}}
                        US.OutMode = CByte(c.Mode)
                        F1.MenuItem28.PerformClick()
                        Dim aot = UI.Form(Of AOutTest)()

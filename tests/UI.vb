@@ -61,6 +61,8 @@ Module UI
             IO.File.Copy(f, IO.Path.Combine(Dir, IO.Path.GetFileName(f)), True)
         Next
         Environment.CurrentDirectory = Dir
+        ' The edit fields take the comma as decimal separator, as in the culture the program runs in.
+        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
         DevicePort = FreePort()
         Device = StartDevice(DevicePort, "50")
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Device.Kill()
