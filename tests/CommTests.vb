@@ -53,6 +53,51 @@ Public Class CommTests
     End Sub
 
     ''' <summary>
+    ''' Berechnen walks the output through 4 mA, 20 mA, 2 V and 10 V; the readings typed at each step give
+    ''' span and zero, which the last Weiter sends. A first reading outside 3..5 mA ends the walk.
+    ''' </summary>
+    <Fact>
+    Sub GuidedAdjustmentComputesAndSendsSpanAndZero()
+        UI.Run(Sub()
+                   Dim reach = Sub(label As Integer) Assert.True(UI.Pump(8000, Function() CalA.Label5.Text = ds(label) & ds(123)), "step " & label)
+                   Dim read = Sub(value As String)
+                                  CalA.AdjEdit.Text = value
+                                  CalA.Button5.Select()
+                                  CalA.Button5.PerformClick()
+                              End Sub
+                   OpenCom(1)
+                   F1.MenuItem22.PerformClick()
+                   CalA.Button4.PerformClick()
+                   CalA.Button5.PerformClick()
+                   CalA.Button5.PerformClick()
+                   reach(223) : read("4,02")
+                   reach(225) : read("20")
+                   CalA.Button5.PerformClick()
+                   reach(230) : read("2,01")
+                   reach(232) : read("10")
+                   reach(224)
+                   UI.Boxes.Clear()
+                   CalA.Button5.PerformClick()
+                   Assert.True(UI.Pump(5000, Function() UI.Boxes.Contains(ds(210))))
+                   IniAdjustValues()
+                   CalA.Button1.PerformClick()
+                   Assert.True(UI.Pump(5000, Function() UI.Boxes.Contains(ds(238))))
+                   Assert.Equal({1099S, 98S, 1099S, 95S}, {PublicDeclarations.SpC, ZrC, SpV, ZrV})
+
+                   CalA.Button4.PerformClick()
+                   CalA.Button5.PerformClick()
+                   CalA.Button5.PerformClick()
+                   reach(223)
+                   UI.Boxes.Clear()
+                   read("5,5")
+                   Assert.Equal({ds(227)}, UI.Boxes)
+                   Assert.Equal(232, CalA.Height)
+                   Assert.True({CalA.Button1, CalA.Button2, CalA.Button3, CalA.Button4}.All(Function(b) b.Enabled))
+                   CalA.Button3.PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>
     ''' A peer on COM 2 answers every telegram with a wrong parity byte: the telegram goes out three
     ''' times, then the error message follows and ComSuccess stays at -1.
     ''' </summary>

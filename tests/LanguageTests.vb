@@ -19,6 +19,10 @@ Public Class LanguageTests
             Dim texts = IO.File.ReadAllLines(IO.Path.Combine(src, name)).Where(Function(l) l.Contains(",")).
                 ToDictionary(Function(l) CInt(l.Substring(0, l.IndexOf(","))), Function(l) l.Substring(l.IndexOf(",") + 1))
             Assert.Empty(used.Where(Function(i) Not texts.ContainsKey(i) OrElse texts(i).Trim() = "").Select(Function(i) name & ": " & i))
+            ' The report prints the upper NAMUR threshold (Inputs: ds(42)) beside ds(381), the lower (ds(43)) beside ds(382).
+            For Each p In {({381, 42}), ({382, 43})}
+                Assert.EndsWith(texts(p(1)).ToLower(), texts(p(0)).ToLower())
+            Next
         Next
     End Sub
 
