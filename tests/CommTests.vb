@@ -33,6 +33,18 @@ Public Class CommTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Waits until the calibration window has sent its values, forgets them here and reads them back
+    ''' from the device with EU103->PC.
+    ''' </summary>
+    Private Shared Function SentAndReadBack() As Short()
+        Assert.True(UI.Pump(5000, Function() UI.Boxes.Contains(ds(210))))
+        IniAdjustValues()
+        CalA.Button1.PerformClick()
+        Assert.True(UI.Pump(5000, Function() UI.Boxes.Contains(ds(238))))
+        Return {PublicDeclarations.SpC, ZrC, SpV, ZrV}
+    End Function
+
     <Fact>
     Sub CalibrationValuesGoOutAndComeBack()
         UI.Run(Sub()
@@ -41,11 +53,7 @@ Public Class CommTests
                    PublicDeclarations.SpC = 1100 : ZrC = 120 : SpV = 1090 : ZrV = 130
                    UI.Boxes.Clear()
                    CalA.Button2.PerformClick()
-                   Assert.True(UI.Pump(5000, Function() UI.Boxes.Contains(ds(210))))
-                   IniAdjustValues()
-                   CalA.Button1.PerformClick()
-                   Assert.True(UI.Pump(5000, Function() UI.Boxes.Contains(ds(238))))
-                   Assert.Equal({1100S, 120S, 1090S, 130S}, {PublicDeclarations.SpC, ZrC, SpV, ZrV})
+                   Assert.Equal({1100S, 120S, 1090S, 130S}, SentAndReadBack())
                    Assert.Equal("4", CalA.SpCEdit.Text)
                    CalA.Button3.PerformClick()
                    Assert.True(F1.Enabled)
@@ -78,11 +86,7 @@ Public Class CommTests
                    reach(224)
                    UI.Boxes.Clear()
                    CalA.Button5.PerformClick()
-                   Assert.True(UI.Pump(5000, Function() UI.Boxes.Contains(ds(210))))
-                   IniAdjustValues()
-                   CalA.Button1.PerformClick()
-                   Assert.True(UI.Pump(5000, Function() UI.Boxes.Contains(ds(238))))
-                   Assert.Equal({1099S, 98S, 1099S, 95S}, {PublicDeclarations.SpC, ZrC, SpV, ZrV})
+                   Assert.Equal({1099S, 98S, 1099S, 95S}, SentAndReadBack())
 
                    CalA.Button4.PerformClick()
                    CalA.Button5.PerformClick()
