@@ -23,6 +23,8 @@ Public Class Calibration
 
     Private Sub Calibration_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         F1.Enabled = True
+        ' Closing the window during the adjustment cancels it as Abbruch does.
+        If AutoAdjState >= 3 Then US.OutMode = OldOutMode
         CalA = Nothing
     End Sub
 
@@ -231,9 +233,27 @@ Public Class Calibration
         ZrVEdit.Enabled = True
         Me.Height = 232
         ' This handler is the single cancel path, for both the user and the timer. It stops
-        ' polling and unlocks the manual controls, but it leaves the device settings as they are.
+        ' polling, unlocks the manual controls and gives the set back the output mode that state
+        ' 2 replaced, but it leaves the device settings as they are.
         Timer1.Stop()
+        If AutoAdjState >= 3 Then US.OutMode = OldOutMode
     End Sub
+
+    ''' <summary>
+    ''' A computed span or zero that the edit boxes would refuse gets their message and cancels the
+    ''' adjustment.
+    ''' </summary>
+    Private Function OutOfRange(ByVal dtdZ As Single, ByVal c As Single) As Boolean
+        If CInt(c) < -128 Or CInt(c) > 127 Then
+            MsgBox(ds(If(c < 0, 236, 237)), MsgBoxStyle.OKOnly Or MsgBoxStyle.Exclamation, ds(1))
+        ElseIf CInt(dtdZ) < -1096 Or CInt(dtdZ) > 1095 Then
+            MsgBox(ds(If(dtdZ < 0, 234, 235)), MsgBoxStyle.OKOnly Or MsgBoxStyle.Exclamation, ds(1))
+        Else
+            Return False
+        End If
+        Button6.PerformClick()
+        Return True
+    End Function
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click 'Weiter
         Dim t0, t1, t, dtdZ, c As Single
@@ -297,7 +317,8 @@ Public Class Calibration
                     dtdZ = CSng((1 / t - 1) / 0.0003906)
                     c = CSng((0.2 * (t - 1) - t0) / 0.0000416)
                     ' CInt rounds half to even before the stored offsets of 1096 and 128 are added
-                    ' back. Unlike the edit boxes, this path applies no range check.
+                    ' back.
+                    If OutOfRange(dtdZ, c) Then Exit Sub
                     SpC = CShort(CInt(dtdZ) + 1096)
                     ZrC = CShort(CInt(c) + 128)
                     UpdateAll()
@@ -348,6 +369,7 @@ Public Class Calibration
                     dtdZ = CSng((1 / t - 1) / 0.0003906)
                     c = CSng((0.2 * (t - 1) - t0) / 0.0000377)
 
+                    If OutOfRange(dtdZ, c) Then Exit Sub
                     SpV = CShort(CInt(dtdZ) + 1096)
                     ZrV = CShort(CInt(c) + 128)
 

@@ -152,7 +152,7 @@ Public Class FMDialog
                 ' In modes 0 and 1 ErrorOut is in tenths; in every other mode it is in twentieths.
                 BaEdit.Text = Format(TS.ErrorOut / 10, "#0.0")
             Case Else
-                BaEdit.Text = Format(TS.ErrorOut / 20, "#0.0")
+                BaEdit.Text = Format(TS.ErrorOut / 20, "#0.00")
         End Select
     End Sub
     Private Sub SetupLdfCheckb()
@@ -244,9 +244,9 @@ Public Class FMDialog
     End Sub
 	
     Private Sub TextBox_Vt_Left(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VtEdit.Leave
-        If IsNumeric(VtEdit.Text) Then
+        Dim a As Integer
+        If Integer.TryParse(VtEdit.Text, a) Then
             ' The range is 0 to 65535; MaxLength 5 limits typing to five digits.
-            Dim a As Integer = Convert.ToInt32(VtEdit.Text)
             If a < 0 Then
                 MsgBox(ds(135), MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, ds(1))
                 SetupVt()
@@ -313,8 +313,8 @@ Public Class FMDialog
     End Sub
 	
     Private Sub TextBox_Tau_Left(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TauEdit.Leave
-        If IsNumeric(TauEdit.Text) Then
-            Dim a As Integer = Convert.ToInt32(TauEdit.Text)
+        Dim a As Integer
+        If Integer.TryParse(TauEdit.Text, a) Then
             If a < 0 Then
                 MsgBox(ds(141), MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, ds(1))
                 SetupTau()
@@ -357,8 +357,8 @@ Public Class FMDialog
     End Sub
 	
     Private Sub TextBox_Bx_Left(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BxEdit.Leave
-        If IsNumeric(BxEdit.Text) Then
-            Dim a As Integer = Convert.ToInt32(BxEdit.Text)
+        Dim a As Integer
+        If Integer.TryParse(BxEdit.Text, a) Then
             If a < 0 Then
                 MsgBox(ds(145), MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, ds(1))
                 SetupBurst()
@@ -380,8 +380,8 @@ Public Class FMDialog
     End Sub
 
     Private Sub TextBox_Bn_Left(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BnEdit.Leave
-        If IsNumeric(BnEdit.Text) Then
-            Dim a As Integer = Convert.ToInt32(BnEdit.Text)
+        Dim a As Integer
+        If Integer.TryParse(BnEdit.Text, a) Then
             If a < 0 Then
                 MsgBox(ds(147), MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, ds(1))
                 SetupBurstN()

@@ -154,7 +154,7 @@ Public Class Form1
         If US.Vt = 0 Then
             g.DrawString(ds(379), f, Brushes.Black, fxr, y)
         Else
-            g.DrawString(Format(US.Vt, "####0"), fB, Brushes.Black, fxr, y)
+            g.DrawString(Format(US.Vt, "####0"), f, Brushes.Black, fxr, y)
         End If
         y = y + vstep
         g.DrawString(ds(367), f, Brushes.Black, fx, y)
@@ -208,7 +208,7 @@ Public Class Form1
             Case 0, 1
                 g.DrawString(Format(US.ErrorOut / 10, "#0.0") & ds(21), f, Brushes.Black, fxr, y)
             Case Else
-                g.DrawString(Format(US.ErrorOut / 20, "#0.0") & ds(22), f, Brushes.Black, fxr, y)
+                g.DrawString(Format(US.ErrorOut / 20, "#0.00") & ds(22), f, Brushes.Black, fxr, y)
         End Select
 
         y = y + vstep + vstep
@@ -690,7 +690,7 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItem_DruckerEinr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
-        Dim ps As New System.Drawing.Printing.PageSettings
+        Dim ps As System.Drawing.Printing.PageSettings = PrintDocument1.DefaultPageSettings
         PageSetupDialog1.PageSettings = ps
         PageSetupDialog1.ShowDialog()
     End Sub

@@ -3,8 +3,11 @@ Option Explicit On
 Public Class ImpOutDialog
 	Inherits System.Windows.Forms.Form
 	
+	Private TS As PublicDeclarations.e103ParameterSet
+	
 	Private Sub ImpOutDialog_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		F1.Enabled = False
+		TS = US
 		WriteCaptions()
 		UpdateAll()
 	End Sub
@@ -43,11 +46,11 @@ Public Class ImpOutDialog
 	
 	Private Sub SetupModulo()
 		' DvModulo is stored in hundredths, so 250 is shown as "2.5".
-		TextBox1.Text = Format(US.DvModulo / 100, "####0.##")
+		TextBox1.Text = Format(TS.DvModulo / 100, "####0.##")
 	End Sub
 	
 	Private Sub SetupCounter()
-		TextBox2.Text = Format(US.DCounter, "#########0")
+		TextBox2.Text = Format(TS.DCounter, "#########0")
 	End Sub
 	
 	Private Sub UpdateAll()
@@ -130,7 +133,7 @@ Public Class ImpOutDialog
 			End If
 			' Stored in hundredths: 12.34 becomes 1234. The 20000000 limit gives at most
 			' 2000000000, which fits in Integer.
-			US.DvModulo = CInt(d * 100)
+			TS.DvModulo = CInt(d * 100)
 		Else
 			MsgBox(ds(129), MsgBoxStyle.Exclamation, ds(1))
 			SetupModulo()
@@ -163,12 +166,14 @@ Public Class ImpOutDialog
 			Exit Sub
 		End If
 		
-		US.DCounter = l
+		TS.DCounter = l
 	End Sub
 	
 	Private Sub Button1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Button1.Click
-		' The divider and counter values were already stored on Leave. Only the mode flags are
-		' written here.
+		' The divider and counter values were stored in TS on Leave and are copied back here with
+		' the mode flags.
+		US.DvModulo = TS.DvModulo
+		US.DCounter = TS.DCounter
 		GetModeSettings()
 		PSetEdited = True
 		Me.Close()

@@ -208,7 +208,7 @@ Public Class Inputs
                 SetupNks()
                 Exit Sub
             End If
-            TS.Iks = 255 - (DVal - 3.8) * 64.4
+            TS.Iks = 255 - (DVal - 3.8) * 64.6
         Else
             MsgBox(ds(129), MsgBoxStyle.Exclamation, ds(1))
             SetupNks() ' neu einstellen

@@ -602,10 +602,11 @@ Module PublicDeclarations
                 ' ErrorOut is doubled here, after the whole file is read, because the
                 ' analogoutmode line comes after errout in saved files. In analog modes 2 and 3
                 ' the stored value is the file value times 20. For example, errout=2.5 becomes 25,
-                ' then 50, and SaveProjectFile writes back 50 / 20 = 2.5.
+                ' then 50, and SaveProjectFile writes back 50 / 20 = 2.5. A file saved from 255 holds
+                ' 12.8, whose double would not fit the byte; it loads as 255.
                 Select Case US.OutMode
                     Case 2, 3
-                        US.ErrorOut = US.ErrorOut * 2
+                        US.ErrorOut = Math.Min(US.ErrorOut * 2, 255)
                 End Select
             End If
             AddMRU(fname)

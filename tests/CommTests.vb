@@ -62,12 +62,14 @@ Public Class CommTests
 
     ''' <summary>
     ''' Berechnen walks the output through 4 mA, 20 mA, 2 V and 10 V; the readings typed at each step give
-    ''' span and zero, which the last Weiter sends. A first reading outside 3..5 mA ends the walk.
+    ''' span and zero, which the last Weiter sends. A first reading outside 3..5 mA ends the walk, and
+    ''' so do readings that give a value the device cannot store. A walk after an ended one polls its
+    ''' first steps every 5 s.
     ''' </summary>
     <Fact>
     Sub GuidedAdjustmentComputesAndSendsSpanAndZero()
         UI.Run(Sub()
-                   Dim reach = Sub(label As Integer) Assert.True(UI.Pump(8000, Function() CalA.Label5.Text = ds(label) & ds(123)), "step " & label)
+                   Dim reach = Sub(label As Integer) Assert.True(UI.Pump(25000, Function() CalA.Label5.Text = ds(label) & ds(123)), "step " & label)
                    Dim read = Sub(value As String)
                                   CalA.AdjEdit.Text = value
                                   CalA.Button5.Select()
@@ -97,6 +99,21 @@ Public Class CommTests
                    Assert.Equal({ds(227)}, UI.Boxes)
                    Assert.Equal(232, CalA.Height)
                    Assert.True({CalA.Button1, CalA.Button2, CalA.Button3, CalA.Button4}.All(Function(b) b.Enabled))
+
+                   ' 4,1 mA and 20 mA pass both windows but give a zero of -150: the walk ends, keeps the
+                   ' values it started from and gives the set back the output mode that the device had.
+                   US.OutMode = 2 : ComSuccess = -1 : Comm.SendParams(False)
+                   Assert.True(UI.Pump(5000, Function() ComSuccess = 0))
+                   CalA.Button4.PerformClick()
+                   CalA.Button5.PerformClick()
+                   CalA.Button5.PerformClick()
+                   reach(223) : read("4,1")
+                   reach(225)
+                   UI.Boxes.Clear()
+                   read("20")
+                   Assert.Equal({ds(236)}, UI.Boxes)
+                   Assert.Equal({1096S, 128S}, {PublicDeclarations.SpC, ZrC})
+                   Assert.Equal(2, CInt(US.OutMode))
                    CalA.Button3.PerformClick()
                End Sub)
     End Sub

@@ -70,6 +70,21 @@ Public Class FileTests
                    US.MEnd = 8765432
                    Dim b = page()
                    Assert.True(Differs(a, b))
+
+                   ' Landscape chosen in File > Page setup is what the document prints in.
+                   Dim t As New Windows.Forms.Timer With {.Interval = 100}
+                   AddHandler t.Tick, Sub()
+                                          Dim dlg = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Controls.Find("radio_landscape", True).Any())
+                                          If dlg Is Nothing Then Exit Sub
+                                          t.Stop()
+                                          CType(dlg.Controls.Find("radio_landscape", True)(0), RadioButton).Checked = True
+                                          CType(dlg.Controls.Find("button_ok", True)(0), Button).PerformClick()
+                                      End Sub
+                   t.Start()
+                   F1.MenuItem7.PerformClick()
+                   Dim landscape = F1.PrintDocument1.DefaultPageSettings.Landscape
+                   F1.PrintDocument1.DefaultPageSettings.Landscape = False
+                   Assert.True(landscape)
                End Sub)
     End Sub
 

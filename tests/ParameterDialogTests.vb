@@ -23,6 +23,20 @@ Public Class ParameterDialogTests
                                                         d.Button1.PerformClick()
                                                     End Sub)
                    Assert.Equal(&H14, CInt(US.ModeFlags))
+
+                   ' A pasted decimal in an integer field is refused; tabbing through the line break
+                   ' output keeps an odd value of a voltage mode.
+                   US.OutMode = 2 : US.ErrorOut = 253
+                   F1.MenuItem24.PerformClick()
+                   Dim fm = UI.Form(Of FMDialog)()
+                   UI.Boxes.Clear()
+                   fm.VtEdit.Select() : fm.VtEdit.Text = "1,5"
+                   fm.BaEdit.Select()
+                   fm.Button1.Select()
+                   Assert.Equal({ds(129)}, UI.Boxes)
+                   fm.Button1.PerformClick()
+                   Assert.Equal(0, US.Vt)
+                   Assert.Equal(253, CInt(US.ErrorOut))
                End Sub)
     End Sub
 
@@ -57,6 +71,14 @@ Public Class ParameterDialogTests
                                                             d.Button1.PerformClick()
                                                         End Sub)
                    Assert.Equal(&H82, CInt(US.ModeFlags))
+
+                   ' Cancel drops a counter that was typed and left.
+                   F1.MenuItem27.PerformClick()
+                   Dim io = UI.Form(Of ImpOutDialog)()
+                   io.TextBox2.Select() : io.TextBox2.Text = "77"
+                   io.TextBox1.Select()
+                   io.Button2.PerformClick()
+                   Assert.Equal(1, US.DCounter)
                End Sub)
     End Sub
 
