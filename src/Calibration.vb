@@ -84,7 +84,7 @@ Public Class Calibration
         SetupZrV()
     End Sub
 
-    Private Sub TextBox_SpC_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SpCEdit.KeyPress
+    Private Sub TextBox_SpC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SpCEdit.KeyPress
         If IsNotInteger(e.KeyChar) Then
             e.Handled = True
         End If
@@ -109,7 +109,7 @@ Public Class Calibration
         End If
     End Sub
 
-    Private Sub TextBox_ZrC_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ZrCEdit.KeyPress
+    Private Sub TextBox_ZrC_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ZrCEdit.KeyPress
         If IsNotInteger(e.KeyChar) Then
             e.Handled = True
         End If
@@ -131,7 +131,7 @@ Public Class Calibration
         End If
     End Sub
 
-    Private Sub TextBox_SpV_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SpVEdit.KeyPress
+    Private Sub TextBox_SpV_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SpVEdit.KeyPress
         If IsNotInteger(e.KeyChar) Then
             e.Handled = True
         End If
@@ -153,7 +153,7 @@ Public Class Calibration
         End If
     End Sub
 
-    Private Sub TextBox_ZrV_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ZrVEdit.KeyPress
+    Private Sub TextBox_ZrV_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ZrVEdit.KeyPress
         If IsNotInteger(e.KeyChar) Then
             e.Handled = True
         End If
@@ -175,7 +175,7 @@ Public Class Calibration
         End If
     End Sub
 
-    Private Sub TextBox_Adj_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AdjEdit.KeyPress
+    Private Sub TextBox_Adj_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles AdjEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then
             e.Handled = True
         End If

@@ -186,7 +186,7 @@ Public Class FMDialog
         WriteCaptions()
     End Sub
 
-    Private Sub TextBox_Mbgn_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MbgnEdit.KeyPress
+    Private Sub TextBox_Mbgn_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MbgnEdit.KeyPress
         ' Setting Handled drops the keystroke. Pasted text never passes through KeyPress, so Leave
         ' still checks IsNumeric.
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
@@ -214,7 +214,7 @@ Public Class FMDialog
         End If
     End Sub
 
-    Private Sub TextBox_MEnd_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MendEdit.KeyPress
+    Private Sub TextBox_MEnd_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MendEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 
@@ -239,7 +239,7 @@ Public Class FMDialog
         End If
     End Sub
 	
-    Private Sub TextBox_Vt_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles VtEdit.KeyPress
+    Private Sub TextBox_Vt_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles VtEdit.KeyPress
         If IsNotInteger(e.KeyChar) Then e.Handled = True
     End Sub
 	
@@ -262,7 +262,7 @@ Public Class FMDialog
         End If
     End Sub
 
-    Private Sub TextBox_Umg_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles UmgEdit.KeyPress
+    Private Sub TextBox_Umg_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles UmgEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 	
@@ -285,7 +285,7 @@ Public Class FMDialog
         End If
     End Sub
 	
-    Private Sub TextBox_Omg_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles OmgEdit.KeyPress
+    Private Sub TextBox_Omg_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles OmgEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 	
@@ -308,7 +308,7 @@ Public Class FMDialog
         End If
     End Sub
 	
-    Private Sub TextBox_Tau_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TauEdit.KeyPress
+    Private Sub TextBox_Tau_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TauEdit.KeyPress
         If IsNotInteger(e.KeyChar) Then e.Handled = True
     End Sub
 	
@@ -330,7 +330,7 @@ Public Class FMDialog
         End If
     End Sub
 
-    Private Sub TextBox_Rmp_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RmpEdit.KeyPress
+    Private Sub TextBox_Rmp_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RmpEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 	
@@ -352,7 +352,7 @@ Public Class FMDialog
         End If
     End Sub
 
-    Private Sub TextBox_Bx_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BxEdit.KeyPress
+    Private Sub TextBox_Bx_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BxEdit.KeyPress
         If IsNotInteger(e.KeyChar) Then e.Handled = True
     End Sub
 	
@@ -375,7 +375,7 @@ Public Class FMDialog
         End If
     End Sub
 
-    Private Sub TextBox_Bn_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BnEdit.KeyPress
+    Private Sub TextBox_Bn_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BnEdit.KeyPress
         If IsNotInteger(e.KeyChar) Then e.Handled = True
     End Sub
 
@@ -398,7 +398,7 @@ Public Class FMDialog
         End If
     End Sub
 
-    Private Sub TextBox_Fmin_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MfEdit.KeyPress
+    Private Sub TextBox_Fmin_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MfEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 
@@ -420,7 +420,7 @@ Public Class FMDialog
         End If
     End Sub
 
-    Private Sub TextBox_Ll_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles LlEdit.KeyPress
+    Private Sub TextBox_Ll_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles LlEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 	
@@ -442,7 +442,7 @@ Public Class FMDialog
         End If
     End Sub
 	
-    Private Sub TextBox_Hl_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles HlEdit.KeyPress
+    Private Sub TextBox_Hl_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles HlEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 	
@@ -466,7 +466,7 @@ Public Class FMDialog
         End If
     End Sub
 
-    Private Sub TextBox_Hy_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles HyEdit.KeyPress
+    Private Sub TextBox_Hy_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles HyEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 	
@@ -488,7 +488,7 @@ Public Class FMDialog
         End If
     End Sub
 
-    Private Sub TextBox_Ba_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BaEdit.KeyPress
+    Private Sub TextBox_Ba_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles BaEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 	

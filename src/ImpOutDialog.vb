@@ -111,7 +111,7 @@ Public Class ImpOutDialog
 	''' <summary>
 	''' Only typed keys are filtered here, so Leave checks the whole text again.
 	''' </summary>
-	Private Sub TextBox1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
+	Private Sub TextBox1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
 		If IsNotNumeric(eventArgs.KeyChar) Then
 			eventArgs.Handled = True
 		End If
@@ -140,7 +140,7 @@ Public Class ImpOutDialog
 		End If
 	End Sub
 	
-	Private Sub TextBox2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
+	Private Sub TextBox2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
 		If IsNotInteger(eventArgs.KeyChar) Then
 			eventArgs.Handled = True
 		End If

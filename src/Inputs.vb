@@ -133,7 +133,7 @@ Public Class Inputs
         SetupVInvCheckb()
     End Sub
 
-    Private Sub NosEdit_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NosEdit.KeyPress
+    Private Sub NosEdit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NosEdit.KeyPress
         ' A key that IsNotNumeric rejects is dropped before it reaches the text box.
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
@@ -162,7 +162,7 @@ Public Class Inputs
         End If
     End Sub
 
-    Private Sub NusEdit_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NusEdit.KeyPress
+    Private Sub NusEdit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NusEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 
@@ -189,7 +189,7 @@ Public Class Inputs
         End If
     End Sub
 
-    Private Sub NksEdit_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NksEdit.KeyPress
+    Private Sub NksEdit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NksEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 
@@ -215,7 +215,7 @@ Public Class Inputs
         End If
     End Sub
 
-    Private Sub NdbEdit_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NdbEdit.KeyPress
+    Private Sub NdbEdit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NdbEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 
@@ -241,7 +241,7 @@ Public Class Inputs
         End If
     End Sub
 
-    Private Sub VIhlEdit_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles VIhlEdit.KeyPress
+    Private Sub VIhlEdit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles VIhlEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 
@@ -268,7 +268,7 @@ Public Class Inputs
         End If
     End Sub
 
-    Private Sub VIllEdit_TextChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles VIllEdit.KeyPress
+    Private Sub VIllEdit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles VIllEdit.KeyPress
         If IsNotNumeric(e.KeyChar) Then e.Handled = True
     End Sub
 
