@@ -35,9 +35,9 @@ Public Class AOutDialog
         Button2.Text = ds(124)
         ' For any other language value no help file is set.
         Select Case language
-            Case 0
+            Case Language.GE
                 HelpProvider1.HelpNamespace = "Eu103g.chm"
-            Case 1, 2
+            Case Language.UK, Language.US
                 HelpProvider1.HelpNamespace = "Eu103e.chm"
         End Select
     End Sub

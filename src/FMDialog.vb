@@ -94,9 +94,9 @@ Public Class FMDialog
         End With
         ' For a language other than 0, 1 or 2, HelpNamespace is left as it was.
         Select Case language
-            Case 0
+            Case Language.GE
                 HelpProvider1.HelpNamespace = "Eu103g.chm"
-            Case 1, 2
+            Case Language.UK, Language.US
                 HelpProvider1.HelpNamespace = "Eu103e.chm"
         End Select
     End Sub

@@ -415,9 +415,9 @@ Public Class Form1
         Select Case language
             ' Language 0 uses the German help file and 1 or 2 the English one. Any other value
             ' keeps the previous file.
-            Case 0
+            Case Language.GE
                 HelpProvider1.HelpNamespace = "Eu103g.chm"
-            Case 1, 2
+            Case Language.UK, Language.US
                 HelpProvider1.HelpNamespace = "Eu103e.chm"
         End Select
 
@@ -442,9 +442,9 @@ Public Class Form1
         UserLogin.Button3.Text = ds(124)
 
         Select Case language
-            Case 0
+            Case Language.GE
                 UserLogin.HelpProvider1.HelpNamespace = "Eu103g.chm"
-            Case 1, 2
+            Case Language.UK, Language.US
                 UserLogin.HelpProvider1.HelpNamespace = "Eu103e.chm"
         End Select
 
@@ -457,9 +457,9 @@ Public Class Form1
         Comm.Button2.Text = ds(124)
 
         Select Case language
-            Case 0
+            Case Language.GE
                 Comm.HelpProvider1.HelpNamespace = "Eu103g.chm"
-            Case 1, 2
+            Case Language.UK, Language.US
                 Comm.HelpProvider1.HelpNamespace = "Eu103e.chm"
         End Select
 
@@ -485,9 +485,9 @@ Public Class Form1
         Mon.Button1.Text = ds(124)
 
         Select Case language
-            Case 0
+            Case Language.GE
                 Mon.HelpProvider1.HelpNamespace = "Eu103g.chm"
-            Case 1, 2
+            Case Language.UK, Language.US
                 Mon.HelpProvider1.HelpNamespace = "Eu103e.chm"
         End Select
 
@@ -727,32 +727,32 @@ Public Class Form1
     ''' language.
     ''' </summary>
     Private Sub MenuItem_deutsch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem33.Click
-        If ReadLanguageFile(0) Then
-            language = 0
+        If ReadLanguageFile(Language.GE) Then
+            language = Language.GE
             WriteCaptions()
         Else
-            MsgBox("missing file " & LgFileNames(0), _
+            MsgBox("missing file " & LgFileNames(Language.GE), _
                         MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, _
                         ds(1))
         End If
     End Sub
 
     Private Sub MenuItem_english_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem34.Click
-        If ReadLanguageFile(1) Then
-            language = 1
+        If ReadLanguageFile(Language.UK) Then
+            language = Language.UK
             WriteCaptions()
         Else
-            MsgBox("missing file " & LgFileNames(1), _
+            MsgBox("missing file " & LgFileNames(Language.UK), _
                         MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, _
                         ds(1))
         End If
     End Sub
     Private Sub MenuItem_lguser_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem35.Click
-        If ReadLanguageFile(2) Then
-            language = 2
+        If ReadLanguageFile(Language.US) Then
+            language = Language.US
             WriteCaptions()
         Else
-            MsgBox("missing file " & LgFileNames(2), _
+            MsgBox("missing file " & LgFileNames(Language.US), _
                         MsgBoxStyle.OKOnly + MsgBoxStyle.Exclamation, _
                         ds(1))
         End If
@@ -844,9 +844,9 @@ Public Class Form1
     ''' </summary>
     Private Sub MenuItem_Inhalt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem30.Click
         Select Case language
-            Case 0
+            Case Language.GE
                 Help.ShowHelp(Me, "Eu103g.chm")
-            Case 1, 2
+            Case Language.UK, Language.US
                 Help.ShowHelp(Me, "Eu103e.chm")
         End Select
     End Sub

@@ -36,9 +36,9 @@ Public Class ImpOutDialog
 			.SetToolTip(TextBox2, ds(349))
 		End With
 		Select Case language
-			Case 0
+			Case Language.GE
 				HelpProvider1.HelpNamespace = "Eu103g.chm"
-			Case 1, 2
+			Case Language.UK, Language.US
 				HelpProvider1.HelpNamespace = "Eu103e.chm"
 		End Select
 	End Sub

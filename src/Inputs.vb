@@ -65,9 +65,9 @@ Public Class Inputs
         End With
         ' Any other language value leaves HelpNamespace as it is.
         Select Case language
-            Case 0 ' German
+            Case Language.GE
                 HelpProvider1.HelpNamespace = "Eu103g.chm"
-            Case 1, 2 ' Engilsh, French
+            Case Language.UK, Language.US
                 HelpProvider1.HelpNamespace = "Eu103e.chm"
         End Select
     End Sub

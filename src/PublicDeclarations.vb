@@ -555,7 +555,7 @@ Module PublicDeclarations
     ''' </summary>
     Public Sub ReadStartFile(ByVal fname As String)
         Dim s As String
-        language = 0
+        language = Language.GE
         oldComPort = ""
         InfoAtStart = True
         mruItemCount = 0

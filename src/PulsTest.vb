@@ -18,9 +18,9 @@ Public Class PulsTest
         Button2.Text = ds(263)
         Button3.Text = ds(124)
         Select Case language
-            Case 0
+            Case Language.GE
                 HelpProvider1.HelpNamespace = "Eu103g.chm"
-            Case 1, 2
+            Case Language.UK, Language.US
                 HelpProvider1.HelpNamespace = "Eu103e.chm"
         End Select
     End Sub
