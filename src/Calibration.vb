@@ -308,8 +308,8 @@ Public Class Calibration
                     ' The two readings become relative errors against the 20 mA full scale. 0.8 is
                     ' (20 - 4) / 20 and 0.2 is 4 / 20. Example: a reading of 4.02 at the low point
                     ' and 20.0 at the high point gives t0 = 0.001, t1 = 0 and t = 0.99875.
-                    t0 = CSng((FirstAdjValue - 4!) / 20!)
-                    t1 = CSng((AdjValue - 20!) / 20!)
+                    t0 = (FirstAdjValue - 4!) / 20!
+                    t1 = (AdjValue - 20!) / 20!
                     t = CSng(1.0# + (t1 - t0) / 0.8)
                     ' With t = 0.99875, dtdZ is (1.0012516 - 1) / 0.0003906 = 3.2, which gives SpC
                     ' = 3 + 1096 = 1099. c is (-0.00025 - 0.001) / 0.0000416 = -30, which gives
@@ -363,8 +363,8 @@ Public Class Calibration
                     ' This is the same derivation for the voltage output, against a 10 V full
                     ' scale with a lower point of 2 V. Only the zero divisor differs from the
                     ' current case.
-                    t0 = CSng((FirstAdjValue - 2!) / 10!)
-                    t1 = CSng((AdjValue - 10!) / 10!)
+                    t0 = (FirstAdjValue - 2!) / 10!
+                    t1 = (AdjValue - 10!) / 10!
                     t = CSng(1.0# + (t1 - t0) / 0.8)
                     dtdZ = CSng((1 / t - 1) / 0.0003906)
                     c = CSng((0.2 * (t - 1) - t0) / 0.0000377)
@@ -450,7 +450,7 @@ Public Class Calibration
             Case 7
                 If ComSuccess = 3 Then ' ALIVE
                     AdjEdit.Enabled = True
-                    AdjEdit.Text = CStr(0)
+                    AdjEdit.Text = "0"
                     AdjEdit.Select()
                     Label5.Text = ds(225) & ds(123)
                     AutoAdjState = 8
@@ -478,7 +478,7 @@ Public Class Calibration
                 If ComSuccess = 3 Then
                     Label6.Text = ds(22)
                     AdjEdit.Enabled = True
-                    AdjEdit.Text = CStr(0)
+                    AdjEdit.Text = "0"
                     AdjEdit.Select()
                     Label5.Text = ds(230) & ds(123)
                     AutoAdjState = 12
@@ -495,7 +495,7 @@ Public Class Calibration
             Case 13
                 If ComSuccess = 3 Then
                     AdjEdit.Enabled = True
-                    AdjEdit.Text = CStr(0)
+                    AdjEdit.Text = "0"
                     AdjEdit.Select()
                     Label5.Text = ds(232) & ds(123)
                     AutoAdjState = 14
