@@ -155,7 +155,7 @@ Public Class FMDialog
                 BaEdit.Text = Format(TS.ErrorOut / 20, "#0.00")
         End Select
     End Sub
-    Private Sub SetupLdfCheckb()
+    Private Sub SetupLfdCheckb()
         ' Bit &H10 set means the checkbox is shown unchecked.
         If (TS.ModeFlags And 16) Then
             Lfd_CheckBox.Checked = False
@@ -182,7 +182,7 @@ Public Class FMDialog
         SetupHl()
         SetupHy()
         SetupBa()
-        SetupLdfCheckb()
+        SetupLfdCheckb()
         WriteCaptions()
     End Sub
 
@@ -545,7 +545,7 @@ Public Class FMDialog
         US.Hl = TS.Hl
         US.Hy = TS.Hy
         US.ErrorOut = TS.ErrorOut
-        ' This is the inverse of SetupLdfCheckb: checked clears bit &H10 and unchecked sets it.
+        ' This is the inverse of SetupLfdCheckb: checked clears bit &H10 and unchecked sets it.
         ' ModeFlags goes straight into US, not through TS.
         If Lfd_CheckBox.Checked Then
             US.ModeFlags = US.ModeFlags And &HEF
