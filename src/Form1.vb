@@ -64,7 +64,7 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' The start file is written on every exit. The port is closed only when openComPort is not
-    ''' empty, which means no port is open.
+    ''' empty, which means a port is open.
     ''' </summary>
     Private Sub MainForm_Close(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles MyBase.Closed
@@ -690,8 +690,7 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItem_DruckerEinr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
-        Dim ps As System.Drawing.Printing.PageSettings = PrintDocument1.DefaultPageSettings
-        PageSetupDialog1.PageSettings = ps
+        PageSetupDialog1.PageSettings = PrintDocument1.DefaultPageSettings
         PageSetupDialog1.ShowDialog()
     End Sub
     Private Sub MenuItem_MRU0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem39.Click
@@ -829,13 +828,11 @@ Public Class Form1
         CalA.Show()
     End Sub
     Private Sub MenuItem_PulsTest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
-        Dim PT As PulsTest
-        PT = New PulsTest
+        Dim PT As New PulsTest
         PT.Show()
     End Sub
     Private Sub MenuItem_AOutTest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem28.Click
-        Dim aot As AOutTest
-        aot = New AOutTest
+        Dim aot As New AOutTest
         aot.Show()
     End Sub
 
